@@ -1,0 +1,629 @@
+Imports Microsoft.Win32
+Imports System.Reflection
+Imports System.Threading
+Imports System.IO
+Imports System.Timers
+
+Partial Public Class ASC
+    Inherits System.Windows.Forms.Form
+
+#Region " Controls "
+
+#End Region
+
+#Region " Declarations "
+
+    'Declares a thread to execute the cleaner method
+
+    'Form properties
+
+    'Defines the delegate 
+
+#End Region
+
+#Region " Properties "
+
+    Public Property runMinimized() As Boolean
+        Get
+            runMinimized = runMinimizedFlag
+        End Get
+        Set(ByVal Value As Boolean)
+            runMinimizedFlag = Value
+        End Set
+    End Property
+
+#End Region
+
+#Region " Form Subs "
+
+    ' Verifies if the form should be run minimized on startup
+    Private Sub verifyRunParameters()
+        ' A minimized start also hides the taskbar button, and only a minimized form lets
+        ' scheduled cleaning run.
+        If runMinimizedFlag Then
+            WindowState = FormWindowState.Minimized
+            ShowInTaskbar = False
+        End If
+    End Sub ' verifyRunParameters
+
+    ''' <summary>
+    ''' Empties tempDir at every start, or creates it if absent. Index.dat files queued by
+    ''' deleteIndexDatFile land here at restart, so this is where they are finally deleted, and it
+    ''' lets indexFileCounter safely start again at 1.
+    ''' </summary>
+    Private Sub maintenanceTempDir()
+        Try
+            Dim tempDir As New DirectoryInfo(Application.StartupPath & "\tempDir\")
+            Dim fileTempDir As String
+            If tempDir.Exists Then
+                For Each fileTempDir In Directory.GetFiles(Application.StartupPath & "\tempDir\")
+                    File.Delete(fileTempDir)
+                Next
+            Else
+                tempDir.Create()
+            End If
+        Catch ex As Exception
+            MsgBox("maintenanceTempDir " & ex.Message.ToString, MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
+        Finally
+        End Try
+    End Sub
+
+    Private Function GetWindowsDir() As String
+        Try
+            Dim s As String
+            Dim n As Long
+            ' Uses a 255-character buffer. GetWindowsDirectory returns the length it wrote, and
+            ' Left trims the padding. Example: "C:\Windows" returns 10. If an exception occurs,
+            ' the function returns Nothing.
+            s = New String("0"c, 255)
+            n = GetWindowsDirectory(s, 255)
+            GetWindowsDir = Strings.Left(s, CInt(n))
+        Catch ex As Exception
+
+        End Try
+    End Function
+
+    Private Sub findIndexDatFiles()
+        Try
+            Dim OldFileName As String = (GetWindowsDir() & "\wininit.ini")
+            Dim NewFileName As String = (GetWindowsDir() & "\wininit.asc")
+            ' If wininit.ini is missing the copy throws, and the index.dat search below is skipped
+            ' because both share this Try.
+            File.Copy(OldFileName, NewFileName, True)
+            findGarbageFiles("C:\Documents and Settings\", "index.dat")
+
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Private Sub deleteIndexDatFile(ByVal path As String)
+        Try
+            Dim di As New DirectoryInfo(Application.StartupPath & "\tempDir\")
+
+            If Not di.Exists Then
+                di.Create()
+            End If
+
+            ' The counter is per process and starts at 0, so each file queued in one run gets a
+            ' distinct numbered name in tempDir.
+            indexFileCounter = indexFileCounter + 1
+            Dim destination As String = di.FullName & indexFileCounter
+            ' Flag 4 is MOVEFILE_DELAY_UNTIL_REBOOT, so the move is only queued and happens at the
+            ' next restart. Files held open by Windows can still be moved this way. Example: the
+            ' third file queued in a run goes to "<startup>\tempDir\3".
+            Dim result As Long = MoveFileEx(path, destination, 4)
+
+            If result <> 1 Then
+
+            End If
+        Catch ex As Exception
+            MsgBox(ex.Message.ToString)
+        End Try
+    End Sub
+
+    ' Creates and displays the toolbar
+    Private Sub initializeToolbar()
+        Try
+            Dim imageListToolBar As ImageList
+            Dim toolBarButton1 As ToolBarButton
+            Dim toolBarButton2 As ToolBarButton
+
+            imageListToolBar = New ImageList
+
+            Dim myAssembly As Assembly = Assembly.GetExecutingAssembly()
+            Dim myStream As Stream
+            Dim myIcon As Image
+
+            myStream = myAssembly.GetManifestResourceStream("AutomaticSystemCleaner.Help.png")
+            myIcon = Image.FromStream(myStream)
+            imageListToolBar.Images.Add(myIcon)
+
+            myStream = myAssembly.GetManifestResourceStream("AutomaticSystemCleaner.Exit.gif")
+            myIcon = Image.FromStream(myStream)
+            imageListToolBar.Images.Add(myIcon)
+
+            toolBarButton1 = New ToolBarButton
+            toolBarButton2 = New ToolBarButton
+
+            ToolBar1.ImageList = imageListToolBar
+
+            toolBarButton1.Text = "Help"
+            toolBarButton1.ImageIndex = 0
+            toolBarButton2.Text = "Exit"
+            toolBarButton2.ImageIndex = 1
+
+            ToolBar1.Buttons.Add(toolBarButton1)
+            ToolBar1.Buttons.Add(toolBarButton2)
+
+            ToolBar1.Appearance = ToolBarAppearance.Normal
+
+            Me.Controls.Add(ToolBar1)
+            ToolBar1.Refresh()
+        Catch ex As Exception
+            MsgBox(ex.Message.ToString)
+        End Try
+    End Sub
+
+    Private Sub automaticScheduler()
+        Try
+            aTimer.AutoReset = True
+            ' The interval is in milliseconds: 1,000,000 ms is about 16.7 minutes. AutoReset keeps
+            ' it firing, so the schedule is checked on every tick, not once.
+            aTimer.Interval = 1000000
+            aTimer.Enabled = True
+        Catch ex As Exception
+
+        End Try
+    End Sub
+
+    Public Sub startCleanerThread(ByVal source As Object, ByVal e As ElapsedEventArgs)
+        Try
+            Dim ts As TimeSpan
+            Dim newDateTime As DateTime
+            ' Example: with scheduledDays = 7, a run happens on the first tick that is more than 7
+            ' days after dateLastRan.
+            Dim scheduledTimeSpan As New TimeSpan(scheduledDays, 0, 0, 0)
+
+            ts = scheduledTimeSpan
+            newDateTime = dateLastRan.Add(ts)
+
+            ' And does not short-circuit, so all three tests are evaluated. A scheduled run starts
+            ' only while the form is minimized.
+            If autoClean = True And DateTime.Compare(DateTime.Now, newDateTime) > 0 And _
+                    Me.WindowState = FormWindowState.Minimized Then
+                loadDefaultSettings()
+                cleanerThread = New System.Threading.Thread(AddressOf cleaner)
+                cleanerThread.IsBackground = True
+                cleanerThread.Start()
+
+                ' The date is saved as soon as the thread starts, not when it ends, so later ticks
+                ' wait another full schedule period.
+                updateDateLastRan()
+            End If
+
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub updateDateLastRan()
+        Try
+            Dim currentTime As System.DateTime = System.DateTime.Now
+            ' This writes to the machine-wide application key, which can fail without
+            ' administrator rights. The catch then saves the date under the current user instead.
+            Application.CommonAppDataRegistry.SetValue("DateLastRan", currentTime)
+            dateLastRan = currentTime
+        Catch ex As Exception
+            updateDateLastRanByUser()
+        End Try
+    End Sub
+
+    Private Sub updateDateLastRanByUser()
+        Try
+            Dim currentTime As System.DateTime = System.DateTime.Now
+            Application.UserAppDataRegistry.SetValue("DateLastRan", currentTime)
+            dateLastRan = currentTime
+        Catch ex As Exception
+        End Try
+    End Sub
+
+#End Region
+
+#Region " Cleaning Stuff "
+
+    Private Sub CleanButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CleanButton.Click
+        ' The caption doubles as the run state: "Clean System Now" means idle, any other text
+        ' means a run is active. The cleaner's Finally restores it, so the exact text must match
+        ' there and here.
+        If CleanButton.Text = "Clean System Now" Then
+            Dim myctrl As Control
+            ' Clears the status images on the first tab only, where the section picture boxes are.
+            For Each myctrl In TabControl.TabPages(0).Controls
+                If TypeOf myctrl Is PictureBox Then
+                    CType(myctrl, PictureBox).Image = Nothing
+                End If
+            Next
+            CleanButton.Text = "Stop"
+
+            cleanerThread = New System.Threading.Thread(AddressOf cleaner)
+            cleanerThread.IsBackground = True
+            cleanerThread.Start()
+        Else
+            cleanerThread.Abort()
+            CleanButton.Text = "Clean System Now"
+            Dim myCtrl As Control
+            For Each myCtrl In TabControl.TabPages(0).Controls
+                If TypeOf myCtrl Is PictureBox Then
+                    ' Only a section still running when Stop was pressed has Tag "radar", so it
+                    ' alone gets the Failure image. Sections that finished keep the Complete
+                    ' image.
+                    If CType(myCtrl, PictureBox).Tag = "radar" Then
+                        CType(myCtrl, PictureBox).Image = images.Images(1)
+                    End If
+                End If
+            Next
+            Me.Cursor = System.Windows.Forms.Cursors.Arrow
+        End If
+    End Sub
+
+
+    Private Sub cleaner()
+        Try
+            ' Invoke runs the delegate on the form's thread and waits for it to return, so
+            ' trialExpired is current when it is read on the next line.
+            If Not isRegistered Then
+                'The form will invoke the delegate, which will execute the
+                'methoed pointed to by the delegate
+                Invoke(verifyLicenseDelegate)
+                If trialExpired Then
+                    Return
+                End If
+            End If
+
+            Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+
+            'Creates Radar Bitmap
+            Dim myAssembly As Assembly = Assembly.GetExecutingAssembly()
+            ' One bitmap is shared by all sections. Each Finally swaps it out, so only one box
+            ' shows it at a time.
+            Dim cleanerBitMap As New Bitmap(myAssembly.GetManifestResourceStream("AutomaticSystemCleaner.radar-transparent.gif"))
+
+            ' Each section has its own Try, so a failure in one never stops the later ones. The
+            ' Finally always sets the Complete image and clears the Tag, even when the section
+            ' threw.
+            If TempFilesCheckBox.Checked = True Then
+                Try
+                    TempFilesPictureBox.Image = cleanerBitMap
+                    TempFilesPictureBox.Tag = "radar"
+                    findDirectories("c:\Documents and Settings\", "Temp")
+                    findDirectories("c:\Windows", "Temp")
+                Catch ex As Exception
+                Finally
+                    TempFilesPictureBox.Image = images.Images(0)
+                    TempFilesPictureBox.Tag = ""
+                End Try
+            End If
+
+            If TempInternetFilesCheckBox.Checked = True Then
+                Try
+                    TempInternetFilesPictureBox.Image = cleanerBitMap
+                    TempInternetFilesPictureBox.Tag = "radar"
+                    findDirectories("c:\Documents and Settings\", "Temporary Internet Files")
+                    Dim tempPath As String = System.Environment.GetFolderPath(Environment.SpecialFolder.InternetCache)
+                    findDirectories("c:\Documents and Settings\", tempPath)
+                Catch ex As Exception
+                Finally
+                    TempInternetFilesPictureBox.Image = images.Images(0)
+                    TempInternetFilesPictureBox.Tag = ""
+                End Try
+            End If
+
+            If DownloadedProgramsCheckBox.Checked = True Then
+                Try
+                    DownloadedProgramFilesPictureBox.Image = cleanerBitMap
+                    DownloadedProgramFilesPictureBox.Tag = "radar"
+                    findDirectories("c:\Windows", "Downloaded Program Files")
+                Catch ex As Exception
+                Finally
+                    DownloadedProgramFilesPictureBox.Image = images.Images(0)
+                    DownloadedProgramFilesPictureBox.Tag = ""
+                End Try
+            End If
+
+            If OfflineWebPagesCheckBox.Checked = True Then
+                Try
+                    OfflineWebPagesPictureBox.Image = cleanerBitMap
+                    OfflineWebPagesPictureBox.Tag = "radar"
+                    findDirectories("c:\Windows", "Offline Web Pages")
+                Catch ex As Exception
+                Finally
+                    OfflineWebPagesPictureBox.Image = images.Images(0)
+                    OfflineWebPagesPictureBox.Tag = ""
+                End Try
+            End If
+
+            If PrefetchFilesCheckBox.Checked = True Then
+                Try
+                    PrefetchFilesPictureBox.Image = cleanerBitMap
+                    PrefetchFilesPictureBox.Tag = "radar"
+                    findDirectories("c:\Windows\Prefetch", "Prefetch")
+                Catch ex As Exception
+                Finally
+                    PrefetchFilesPictureBox.Image = images.Images(0)
+                    PrefetchFilesPictureBox.Tag = ""
+                End Try
+            End If
+
+            If CookiesCheckBox.Checked = True Then
+                Try
+                    CookiesPictureBox.Image = cleanerBitMap
+                    CookiesPictureBox.Tag = "radar"
+                    findDirectories("c:\Documents and Settings\", "Cookies")
+                Catch ex As Exception
+                Finally
+                    CookiesPictureBox.Image = images.Images(0)
+                    CookiesPictureBox.Tag = ""
+                End Try
+            End If
+
+            If WindowsUpdateCheckBox.Checked = True Then
+                Try
+                    WindowsUpdateFilesPictureBox.Image = cleanerBitMap
+                    WindowsUpdateFilesPictureBox.Tag = "radar"
+                    deleteWindowsUpdateFiles()
+                Catch ex As Exception
+                Finally
+                    WindowsUpdateFilesPictureBox.Image = images.Images(0)
+                    WindowsUpdateFilesPictureBox.Tag = ""
+                End Try
+            End If
+
+            If GarbageFilesCheckBox.Checked = True Then
+                Try
+                    GarbageFilesPictureBox.Image = cleanerBitMap
+                    GarbageFilesPictureBox.Tag = "radar"
+                    ' Four separate passes over the whole C:\ tree, one per pattern.
+                    findGarbageFiles("C:\", "*.tmp")
+                    findGarbageFiles("C:\", "*.log")
+                    findGarbageFiles("C:\", "*.gid")
+                    findGarbageFiles("C:\", "*.chk")
+                Catch ex As Exception
+                Finally
+                    GarbageFilesPictureBox.Image = images.Images(0)
+                    GarbageFilesPictureBox.Tag = ""
+                End Try
+            End If
+
+            If RecycleBinCheckBox.Checked = True Then
+                Try
+                    RecycleBinPictureBox.Image = cleanerBitMap
+                    RecycleBinPictureBox.Tag = "radar"
+                    emptyRecycleBinEmpty("", True, True, True)
+                Catch ex As Exception
+                Finally
+                    RecycleBinPictureBox.Image = images.Images(0)
+                    RecycleBinPictureBox.Tag = ""
+                End Try
+            End If
+
+            If InternetHistoryCheckBox.Checked = True Then
+                Try
+                    InternetHistoryPictureBox.Image = cleanerBitMap
+                    InternetHistoryPictureBox.Tag = "radar"
+                    findDirectories("c:\Documents and Settings\", "History")
+                    findGarbageFiles("C:\Documents and Settings\", "index.dat")
+                    deleteInternetHistory()
+                    setMaintCleanupScheduler()
+                Catch ex As Exception
+                Finally
+                    InternetHistoryPictureBox.Image = images.Images(0)
+                    InternetHistoryPictureBox.Tag = ""
+                End Try
+            End If
+            If RunHistoryCheckBox.Checked = True Then
+                Try
+                    RunHistoryPictureBox.Image = cleanerBitMap
+                    RunHistoryPictureBox.Tag = "radar"
+                    Dim myRegKey As RegistryKey
+                    myRegKey = Registry.CurrentUser.OpenSubKey("Software\\Microsoft\\Windows\\CurrentVersion\\Explorer", True)
+                    ' DeleteSubKeyTree removes the entire RunMRU key with its values. If the
+                    ' Explorer key cannot be opened, the call throws and the catch skips it.
+                    myRegKey.DeleteSubKeyTree("RunMRU")
+                Catch ex As Exception
+                Finally
+                    RunHistoryPictureBox.Image = images.Images(0)
+                    RunHistoryPictureBox.Tag = ""
+                End Try
+            End If
+            If RecentDocumentsCheckBox.Checked = True Then
+                Try
+                    RecentDocumentsPictureBox.Image = cleanerBitMap
+                    RecentDocumentsPictureBox.Tag = "radar"
+                    Dim myRegKey As RegistryKey
+                    myRegKey = Registry.CurrentUser.OpenSubKey("Software\\Microsoft\\Windows\\CurrentVersion\\Explorer", True)
+                    myRegKey.DeleteSubKeyTree("RecentDocs")
+                Catch ex As Exception
+                Finally
+                    RecentDocumentsPictureBox.Image = images.Images(0)
+                    RecentDocumentsPictureBox.Tag = ""
+                End Try
+            End If
+        Catch ex As Exception
+        Finally
+            ' Runs on every exit, including the early return for an expired trial, so the button
+            ' always returns to its idle caption.
+            CleanButton.Text = "Clean System Now"
+            Me.Cursor = System.Windows.Forms.Cursors.Arrow
+        End Try
+    End Sub
+
+    Private Sub deleteInternetHistory()
+        Try
+            ' Each key has its own Try, so a missing TypedURLs key does not prevent clearing
+            ' ACMru.
+            Try
+                Dim myRegKey As RegistryKey
+                myRegKey = Registry.CurrentUser.OpenSubKey("Software\\Microsoft\\Internet Explorer", True)
+                myRegKey.DeleteSubKeyTree("TypedURLs")
+            Catch ex As Exception
+            End Try
+
+            Try
+                Dim myRegKey As RegistryKey
+                myRegKey = Registry.CurrentUser.OpenSubKey("Software\\Microsoft\\Search Assistant", True)
+                myRegKey.DeleteSubKeyTree("ACMru")
+            Catch ex As Exception
+            End Try
+
+            Try
+
+            Catch ex As Exception
+            End Try
+
+        Catch ex As Exception
+
+        Finally
+        End Try
+    End Sub
+
+#End Region
+
+#Region " Misc Procedures "
+
+    Private Sub createImageList()
+        Try
+            Dim myAssembly As Assembly = Assembly.GetExecutingAssembly()
+            Dim myStream As Stream
+            Dim myIcon As Image
+
+            ' Image order matters: index 0 is Complete and index 1 is Failure. The cleaner and the
+            ' Stop handler both use these indexes.
+            myStream = myAssembly.GetManifestResourceStream("AutomaticSystemCleaner.Complete.png")
+            myIcon = Image.FromStream(myStream)
+            images.Images.Add(myIcon)
+
+            myStream = myAssembly.GetManifestResourceStream("AutomaticSystemCleaner.Failure.png")
+            myIcon = Image.FromStream(myStream)
+            images.Images.Add(myIcon)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+#End Region
+
+    Private Sub ASC_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        Try
+            ' Runs first so other instances are already ended before settings are loaded.
+            oneInstanceTest()
+            createImageList()
+            loadDefaultSettings()
+            initializeToolbar()
+            verifyRunParameters()
+            buildContextMenu()
+            ' The handler is always attached, but the timer is enabled only when autoClean is set.
+            AddHandler aTimer.Elapsed, AddressOf startCleanerThread
+            AddHandler AboutASC.isRegistered, AddressOf setIsRegistered
+
+            If autoClean = True Then
+                automaticScheduler()
+            End If
+
+            NotifyIcon1.Visible = showIcon
+            SaveSettingsButton.Enabled = False
+
+            maintenanceTempDir()
+
+            ' Unregistered copies get the unlock menu and a trial check on every start.
+            If Not isRegistered Then
+                unlockMenu.Text = "Unlock Automatic System Cleaner"
+                MainMenu1.MenuItems.Add(unlockMenu)
+                AddHandler unlockMenu.Click, AddressOf unlockMenuClick
+                verifyLicense()
+            End If
+        Catch ex As Exception
+        End Try
+    End Sub
+
+#Region "Verfiy License"
+    'Methods for License
+    Private Sub oneInstanceTest()
+        Try
+            Dim fileName As String
+            Dim allProcessesArray() As Process
+            Dim processID As Integer
+            Dim runningProcess As Process
+
+            Try
+                'Get the Name of the current executable
+                fileName = Process.GetCurrentProcess.MainModule.ModuleName
+                'Get all the processes with that name
+                allProcessesArray = Process.GetProcessesByName(System.IO.Path.GetFileNameWithoutExtension(fileName))
+                'If there is only one process, this is the only instance else kill other processes
+                If allProcessesArray.Length > 1 Then
+                    processID = Process.GetCurrentProcess().Id
+                    For Each runningProcess In allProcessesArray
+                        If runningProcess.Id <> processID Then
+                            runningProcess.Kill()
+                        End If
+                    Next
+                End If
+            Catch ex As Exception
+                MsgBox("oneInstanceTest " & ex.Message.ToString(), MsgBoxStyle.Critical + MsgBoxStyle.OkOnly)
+            End Try
+        Finally
+        End Try
+    End Sub
+    Private Sub verifyLicense()
+        Try
+            Dim currentDate As DateTime = DateTime.Now
+            Dim ts As TimeSpan
+            Dim newDateTime As DateTime
+            ' The trial lasts 15 days from dateInstalled. Example: installed 10 days ago means
+            ' still in trial; 16 days ago means expired.
+            Dim trialPeriodTimeSpan As New TimeSpan(15, 0, 0, 0)
+
+            ts = trialPeriodTimeSpan
+            newDateTime = dateInstalled.Add(ts)
+
+            If DateTime.Compare(currentDate, newDateTime) > 0 Then
+                trialExpired = True
+                ' Only the Clean button is disabled here. Scheduled runs still reach cleaner,
+                ' which checks the license again and returns.
+                CleanButton.Enabled = False
+            Else
+                trialExpired = False
+            End If
+
+            ' Shown on every check while unregistered, both expired and in trial.
+            showTrialMessage()
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Handles AboutASC.isRegistered: re-enables cleaning and removes the unlock menu.
+    ''' </summary>
+    Private Sub setIsRegistered()
+        Try
+            CleanButton.Enabled = True
+            MainMenu1.MenuItems.Remove(unlockMenu)
+        Catch ex As Exception
+        End Try
+    End Sub
+
+    Private Sub showTrialMessage()
+        Try
+            Dim trialMessageBox As New TrialMessageBox
+            ' The text is replaced only on expiry; otherwise the dialog keeps its own text. Show
+            ' does not block, so loading continues.
+            If trialExpired Then
+                trialMessageBox.setMessageText = "The trial period for Automatic System Cleaner has ended. In order to continue using this application you must purchase it by clicking on the Purchase button shown below or by visiting www.jalvivo.com."
+            End If
+            trialMessageBox.Show()
+        Catch ex As Exception
+
+        End Try
+    End Sub
+#End Region
+
+End Class
