@@ -309,8 +309,10 @@ Partial Public Class ASC
                     TempInternetFilesPictureBox.Image = cleanerBitMap
                     TempInternetFilesPictureBox.Tag = "radar"
                     findDirectories("c:\Documents and Settings\", "Temporary Internet Files")
+                    ' The user's own cache is cleared like a matching folder; an empty path clears nothing.
                     Dim tempPath As String = System.Environment.GetFolderPath(Environment.SpecialFolder.InternetCache)
-                    findDirectories("c:\Documents and Settings\", tempPath)
+                    deleteFiles(tempPath)
+                    deleteSubDirectories(tempPath)
                 Catch ex As Exception
                 Finally
                     TempInternetFilesPictureBox.Image = images.Images(0)

@@ -299,6 +299,8 @@ Partial Public Class ASC
             ' and loop through the arrDirs():
             Dim dirInfo As DirectoryInfo
             For Each dirInfo In arrDirs
+                ' A document folder's own files are listed here, before the skip above sees it.
+                If dirInfo.Name = "My Documents" Or dirInfo.Name = "Documents" Then Continue For
 
                 ' Each subdirectory has its own Try, so an unreadable folder is skipped and its
                 ' siblings are still searched.
@@ -568,7 +570,7 @@ Partial Public Class ASC
             If autoClean Then
 
                 ' The day interval is validated only when automatic cleaning is on.
-                validateDaysBetween()
+                validateDaysBetween(Application.CommonAppDataRegistry)
 
             End If
 

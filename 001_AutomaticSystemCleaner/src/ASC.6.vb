@@ -37,7 +37,7 @@ Partial Public Class ASC
             ' The day count is stored only while auto clean is on. With it off, the old stored
             ' value is kept.
             If autoClean Then
-                validateDaysBetween()
+                validateDaysBetween(Application.UserAppDataRegistry)
             End If
             ' Runs even when the day count was rejected; scheduledDays then keeps its previous
             ' value.
@@ -115,13 +115,13 @@ Partial Public Class ASC
     ''' <summary>
     ''' Accepts anything IsNumeric accepts and keeps Int of it. For example, " 7.9" becomes 7 and
     ''' the box is rewritten to "7". Int rounds down, so "-2.5" becomes -3, and zero and negatives
-    ''' pass through. A value beyond Integer range is written to the registry first; the assignment
+    ''' pass through. A value beyond Integer range is written to settingsKey first; the assignment
     ''' to scheduledDays then throws and is swallowed, leaving the field and box unchanged.
     ''' </summary>
-    Private Sub validateDaysBetween()
+    Private Sub validateDaysBetween(ByVal settingsKey As RegistryKey)
         Try
             If IsNumeric(ScheduledDaysTextBox.Text) Then
-                Application.UserAppDataRegistry.SetValue("ScheduledDays", Int(Trim(ScheduledDaysTextBox.Text)))
+                settingsKey.SetValue("ScheduledDays", Int(Trim(ScheduledDaysTextBox.Text)))
                 scheduledDays = Int(Trim(ScheduledDaysTextBox.Text))
                 ScheduledDaysTextBox.Text = Int(Trim(ScheduledDaysTextBox.Text))
             Else

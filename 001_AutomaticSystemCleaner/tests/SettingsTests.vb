@@ -1,0 +1,102 @@
+Imports System.Reflection
+Imports System.Threading
+
+''' <summary>Jobs 6 to 9: saved settings, the scheduled clean, the tray and the session end.</summary>
+Public Class SettingsTests
+    Private Const run As String = "Software\Microsoft\Windows\CurrentVersion\Run"
+
+    <Fact>
+    Sub SavedSettingsLoadAtTheNextStartAndAutoCleanWritesTheRunEntry()
+        NewDrive()
+        Dim form As ASC = Open()
+        Find(Of CheckBox)(form, "DeleteTempFilesCheckBox").Checked = False
+        Find(Of CheckBox)(form, "ShowIconCheckBox").Checked = False
+        Find(Of TextBox)(form, "ScheduledDaysTextBox").Text = "7"
+        Click(form, "SaveSettingsButton")
+        form.Dispose()
+        Assert.Equal(Application.ExecutablePath & " True", Registry.LocalMachine.OpenSubKey(run).GetValue("AutomaticSystemCleaner"))
+
+        form = Open()
+        Assert.False(Find(Of CheckBox)(form, "DeleteTempFilesCheckBox").Checked)
+        Assert.False(Find(Of CheckBox)(form, "TempFilesCheckBox").Checked)
+        Assert.False(Find(Of CheckBox)(form, "ShowIconCheckBox").Checked)
+        Assert.True(Find(Of CheckBox)(form, "AutoCleanCheckBox").Checked)
+        Assert.Equal("7", Find(Of TextBox)(form, "ScheduledDaysTextBox").Text)
+
+        Find(Of TextBox)(form, "ScheduledDaysTextBox").Text = "weekly"
+        Assert.Equal({"Please enter a valid number for the Days between Automatic Cleaning."}, Answer(Sub() Click(form, "SaveSettingsButton")))
+        Assert.Equal("7", Application.CommonAppDataRegistry.GetValue("ScheduledDays"))
+
+        Find(Of CheckBox)(form, "AutoCleanCheckBox").Checked = False
+        Click(form, "SaveSettingsButton")
+        Assert.Null(Registry.LocalMachine.OpenSubKey(run).GetValue("AutomaticSystemCleaner"))
+        form.Dispose()
+    End Sub
+
+    ''' <summary>The timer's tick, with the window minimized by the user.</summary>
+    Private Shared Sub Tick(ByVal form As ASC)
+        form.WindowState = FormWindowState.Minimized
+        WaitUntil(Function() form.WindowState = FormWindowState.Minimized)
+        form.startCleanerThread(Nothing, Nothing)
+        WaitUntil(Function() Field(form, "cleanerThread") Is Nothing OrElse Not CType(Field(form, "cleanerThread"), Thread).IsAlive)
+        Application.DoEvents()
+        CloseDialogs()
+    End Sub
+
+    <Fact>
+    Sub ScheduledCleanRunsTheSavedItemsWhenDueAndNotBefore()
+        NewDrive()
+        Dim form As ASC = Open()
+        Find(Of CheckBox)(form, "TempFilesCheckBox").Checked = False
+        Dim temp As String = MakeFile("c:/Windows/Temp/a.txt")
+        Tick(form)
+        Assert.False(File.Exists(temp))
+        Assert.InRange(CDate(Application.CommonAppDataRegistry.GetValue("DateLastRan")), Date.Now.AddMinutes(-1), Date.Now)
+
+        MakeFile("c:/Windows/Temp/a.txt")
+        Tick(form)
+        Assert.True(File.Exists(temp))
+        form.Dispose()
+    End Sub
+
+    <Fact>
+    Sub ScheduledCleanDeletesNothingOnceTheTrialHasExpired()
+        NewDrive()
+        Open().Dispose()
+        Application.CommonAppDataRegistry.SetValue("DateInstalled", Date.Now.AddDays(-16))
+        Dim temp As String = MakeFile("c:/Windows/Temp/a.txt")
+        Dim form As ASC = Open()
+        Tick(form)
+        Assert.True(File.Exists(temp))
+        form.Dispose()
+    End Sub
+
+    ' Mono's Application.Exit raises Closing again, and this handler calls it again until the
+    ' stack overflows (README): the Exit branch of closing isn't run here.
+    <Fact>
+    Sub ClosingHidesTheWindowWhileAutoCleanIsOnAndOpenBringsItBack()
+        NewDrive()
+        Dim form As ASC = Open()
+        form.Close()
+        Assert.False(form.IsDisposed)
+        Assert.False(form.ShowInTaskbar)
+        CType(Field(form, "_ContextMenu1"), ContextMenu).MenuItems(0).PerformClick()
+        Assert.Equal(FormWindowState.Normal, form.WindowState)
+        Assert.True(form.ShowInTaskbar)
+        form.Dispose()
+    End Sub
+
+    <Fact>
+    Sub OnlyQueryEndSessionMarksTheSessionEndThatLetsClosingEndTheProgram()
+        NewDrive()
+        Dim form As ASC = Open()
+        Dim systemShutdown As FieldInfo = GetType(ASC).GetField("systemShutdown", BindingFlags.NonPublic Or BindingFlags.Static)
+        Dim wndProc As MethodInfo = GetType(ASC).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance)
+        wndProc.Invoke(form, {Message.Create(form.Handle, &H10, IntPtr.Zero, IntPtr.Zero)})
+        Assert.False(CBool(systemShutdown.GetValue(Nothing)))
+        wndProc.Invoke(form, {Message.Create(form.Handle, &H11, IntPtr.Zero, IntPtr.Zero)})
+        Assert.True(CBool(systemShutdown.GetValue(Nothing)))
+        systemShutdown.SetValue(Nothing, False)
+        form.Dispose()
+    End Sub
+End Class

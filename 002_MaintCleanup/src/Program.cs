@@ -1,0 +1,7 @@
+namespace MaintCleanup
+{
+    static class Program
+    {
+        static void Main() => MaintCleanup.Main.Start();
+    }
+}
