@@ -13,14 +13,18 @@ Module Harness
     Private driveCount As Integer
 
     ''' <summary>
-    ''' Makes a new working directory holding the drive c: (and the link C:) and empties the
-    ''' scratch registry but for the Run and RunOnce keys that Windows always has.
+    ''' Makes a new working directory holding the drive c: (and the link C:), empties the scratch
+    ''' registry but for the Run and RunOnce keys that Windows always has, and closes all windows.
     ''' </summary>
     Function NewDrive() As String
         If Not Environment.GetEnvironmentVariable("HOME").StartsWith(scratch) OrElse
                 Not ("" & Environment.GetEnvironmentVariable("MONO_REGISTRY_PATH")).StartsWith(scratch) Then
             Throw New InvalidOperationException("Run the tests through tests/run: they delete files.")
         End If
+        ' Windows that a failed test left open.
+        For Each form In Application.OpenForms.Cast(Of Form)().ToList()
+            form.Dispose()
+        Next
         driveCount += 1
         Dim drive As String = Path.Combine(scratch, "drive" & driveCount)
         Directory.CreateDirectory(Path.Combine(drive, "c:"))
