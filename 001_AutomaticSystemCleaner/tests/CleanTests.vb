@@ -50,7 +50,7 @@ Public Class CleanTests
         Assert.False(Directory.Exists("c:/Windows/$NtUninstallKB1$"))
         Assert.True(Directory.Exists(user & "Local Settings/History"))
         Assert.False(File.Exists(indexDat))
-        Assert.Equal("index.dat", File.ReadAllText(Path.Combine(Application.StartupPath, "tempDir", "1")).Substring(user.Length + 17))
+        Assert.Equal(user & "Application Data/index.dat", File.ReadAllText(Path.Combine(Application.StartupPath, "tempDir", "1")))
         Assert.False(File.Exists(trash))
         Assert.Null(Registry.CurrentUser.OpenSubKey(explorer & "\RunMRU"))
         Assert.Null(Registry.CurrentUser.OpenSubKey(explorer & "\RecentDocs"))
