@@ -120,7 +120,12 @@ Module Harness
     ''' <summary>Clicks Clean and waits for the cleaner thread to end.</summary>
     Sub Clean(ByVal form As ASC)
         Click(form, "CleanButton")
-        WaitUntil(Function() Not CType(Field(form, "cleanerThread"), Thread).IsAlive)
+        WaitForCleaner(form)
+    End Sub
+
+    ''' <summary>Waits for the cleaner thread, if one was started, and closes the trial box it opens.</summary>
+    Sub WaitForCleaner(ByVal form As ASC)
+        WaitUntil(Function() Field(form, "cleanerThread") Is Nothing OrElse Not CType(Field(form, "cleanerThread"), Thread).IsAlive)
         Application.DoEvents()
         CloseDialogs()
     End Sub

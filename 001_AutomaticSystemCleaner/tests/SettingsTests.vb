@@ -1,5 +1,4 @@
 Imports System.Reflection
-Imports System.Threading
 
 ''' <summary>Jobs 6 to 9: saved settings, the scheduled clean, the tray and the session end.</summary>
 Public Class SettingsTests
@@ -38,9 +37,7 @@ Public Class SettingsTests
         form.WindowState = FormWindowState.Minimized
         WaitUntil(Function() form.WindowState = FormWindowState.Minimized)
         form.startCleanerThread(Nothing, Nothing)
-        WaitUntil(Function() Field(form, "cleanerThread") Is Nothing OrElse Not CType(Field(form, "cleanerThread"), Thread).IsAlive)
-        Application.DoEvents()
-        CloseDialogs()
+        WaitForCleaner(form)
     End Sub
 
     <Fact>
