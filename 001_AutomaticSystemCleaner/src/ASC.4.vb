@@ -514,13 +514,18 @@ Partial Public Class ASC
 #End Region
 
     Private Sub ASC_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Load comes again when hiding the taskbar button recreates the window: start up once.
+        Static loaded As Boolean
+        If loaded Then Return
+        loaded = True
         Try
             ' Runs first so other instances are already ended before settings are loaded.
             oneInstanceTest()
             createImageList()
             loadDefaultSettings()
             initializeToolbar()
-            verifyRunParameters()
+            ' Minimizes once the window is shown: a state set during the first Load is not kept.
+            BeginInvoke(New MethodInvoker(AddressOf verifyRunParameters))
             buildContextMenu()
             ' The handler is always attached, but the timer is enabled only when autoClean is set.
             AddHandler aTimer.Elapsed, AddressOf startCleanerThread

@@ -327,9 +327,7 @@ Partial Public Class ASC
     ''' </summary>
     Private Sub ASC_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         If systemShutdown Then 'User is shutting down the system
-            ' Exiting here lets the session end proceed instead of being held up by a cancelled
-            ' close.
-            Application.Exit()
+            ' The close is not cancelled, so the program ends and the session end proceeds.
         Else
             If autoClean Then
                 e.Cancel = True
@@ -338,7 +336,6 @@ Partial Public Class ASC
                 Me.ShowInTaskbar = False
             Else
                 NotifyIcon1.Visible = False
-                Application.Exit()
             End If
         End If
     End Sub

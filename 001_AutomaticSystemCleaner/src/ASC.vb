@@ -103,6 +103,9 @@ Partial Public Class ASC
 
     Public Sub New()
         InitializeComponent()
+        ' Mono's NotifyIcon(IContainer) leaves the container out, so Dispose would miss the tray
+        ' icon; in .NET it is there already and this does nothing.
+        components.Add(NotifyIcon1)
     End Sub
 
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
