@@ -58,10 +58,16 @@ Module Harness
     ''' <summary>Runs mainModule.Main with args and hands its window to inspect, then ends it.</summary>
     Sub RunMain(ByVal args As String(), ByVal inspect As Action(Of ASC))
         Dim failure As ExceptionDispatchInfo = Nothing
+        Dim inspected As Boolean
         Dim timer As New System.Windows.Forms.Timer With {.Interval = 500}
         AddHandler timer.Tick, Sub()
                                    timer.Stop()
-                                   Dim form As ASC = Application.OpenForms.OfType(Of ASC)().Single()
+                                   inspected = True
+                                   ' Mono leaves a window out of OpenForms once hiding its taskbar
+                                   ' button has recreated it: the window is the last that Load
+                                   ' subscribed to AboutASC.isRegistered.
+                                   Dim registered As [Delegate] = CType(GetType(AboutASC).GetField("isRegisteredEvent", BindingFlags.NonPublic Or BindingFlags.Static).GetValue(Nothing), [Delegate])
+                                   Dim form As ASC = CType(registered.GetInvocationList().Last().Target, ASC)
                                    Try
                                        inspect(form)
                                    Catch ex As Exception
@@ -74,6 +80,7 @@ Module Harness
         GetType(ASC).Assembly.GetType("AutomaticSystemCleaner.mainModule").GetMethod("Main").Invoke(Nothing, {args})
         timer.Dispose()
         If failure IsNot Nothing Then failure.Throw()
+        Assert.True(inspected, "mainModule.Main ended before its window could be inspected.")
     End Sub
 
     ''' <summary>Disposes every open window but the main one.</summary>

@@ -1,6 +1,6 @@
 Imports System.Reflection
 
-''' <summary>Jobs 6 to 9: saved settings, the scheduled clean, the tray and the session end.</summary>
+''' <summary>Jobs 2, 6 to 9: the minimized start, saved settings, the scheduled clean, the tray and the session end.</summary>
 Public Class SettingsTests
     Private Const run As String = "Software\Microsoft\Windows\CurrentVersion\Run"
 
@@ -68,19 +68,44 @@ Public Class SettingsTests
         form.Dispose()
     End Sub
 
-    ' Mono's Application.Exit raises Closing again, and this handler calls it again until the
-    ' stack overflows (README): the Exit branch of closing isn't run here.
     <Fact>
-    Sub ClosingHidesTheWindowWhileAutoCleanIsOnAndOpenBringsItBack()
+    Sub MinimizedStartHidesTheWindowAndLetsTheScheduledCleanRun()
+        NewDrive()
+        Dim temp As String = MakeFile("c:/Windows/Temp/a.txt")
+        RunMain({"True"}, Sub(form)
+                              WaitUntil(Function() form.WindowState = FormWindowState.Minimized)
+                              Assert.False(form.ShowInTaskbar)
+                              form.startCleanerThread(Nothing, Nothing)
+                              WaitForCleaner(form)
+                              Assert.False(File.Exists(temp))
+                          End Sub)
+    End Sub
+
+    <Fact>
+    Sub ClosingHidesTheWindowWhileAutoCleanIsOnAndOpenBringsItBackOnce()
         NewDrive()
         Dim form As ASC = Open()
         form.Close()
-        Assert.False(form.IsDisposed)
+        WaitUntil(Function() form.WindowState = FormWindowState.Minimized)
         Assert.False(form.ShowInTaskbar)
         CType(Field(form, "_ContextMenu1"), ContextMenu).MenuItems(0).PerformClick()
-        Assert.Equal(FormWindowState.Normal, form.WindowState)
+        WaitUntil(Function() form.WindowState = FormWindowState.Normal)
+        Application.DoEvents()
         Assert.True(form.ShowInTaskbar)
+        Assert.Equal({"Help", "Exit"}, Find(Of ToolBar)(form, "ToolBar1").Buttons.Cast(Of ToolBarButton)().Select(Function(b) b.Text))
+        Assert.Empty(Application.OpenForms.OfType(Of TrialMessageBox)())
         form.Dispose()
+    End Sub
+
+    <Fact>
+    Sub ExitEndsTheProgramWhileAutoCleanIsOff()
+        NewDrive()
+        RunMain({}, Sub(form)
+                        Find(Of CheckBox)(form, "AutoCleanCheckBox").Checked = False
+                        Click(form, "SaveSettingsButton")
+                        form.Menu.MenuItems(2).PerformClick()
+                        Assert.True(form.IsDisposed)
+                    End Sub)
     End Sub
 
     <Fact>
@@ -91,9 +116,16 @@ Public Class SettingsTests
         Dim wndProc As MethodInfo = GetType(ASC).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance)
         wndProc.Invoke(form, {Message.Create(form.Handle, &H10, IntPtr.Zero, IntPtr.Zero)})
         Assert.False(CBool(systemShutdown.GetValue(Nothing)))
-        wndProc.Invoke(form, {Message.Create(form.Handle, &H11, IntPtr.Zero, IntPtr.Zero)})
-        Assert.True(CBool(systemShutdown.GetValue(Nothing)))
-        systemShutdown.SetValue(Nothing, False)
         form.Dispose()
+        Try
+            RunMain({}, Sub(main)
+                            wndProc.Invoke(main, {Message.Create(main.Handle, &H11, IntPtr.Zero, IntPtr.Zero)})
+                            Assert.True(CBool(systemShutdown.GetValue(Nothing)))
+                            main.Close()
+                            Assert.True(main.IsDisposed)
+                        End Sub)
+        Finally
+            systemShutdown.SetValue(Nothing, False)
+        End Try
     End Sub
 End Class
