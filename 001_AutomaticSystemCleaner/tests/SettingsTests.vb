@@ -111,14 +111,12 @@ Public Class SettingsTests
     <Fact>
     Sub OnlyQueryEndSessionMarksTheSessionEndThatLetsClosingEndTheProgram()
         NewDrive()
-        Dim form As ASC = Open()
         Dim systemShutdown As FieldInfo = GetType(ASC).GetField("systemShutdown", BindingFlags.NonPublic Or BindingFlags.Static)
         Dim wndProc As MethodInfo = GetType(ASC).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance)
-        wndProc.Invoke(form, {Message.Create(form.Handle, &H10, IntPtr.Zero, IntPtr.Zero)})
-        Assert.False(CBool(systemShutdown.GetValue(Nothing)))
-        form.Dispose()
         Try
             RunMain({}, Sub(main)
+                            wndProc.Invoke(main, {Message.Create(main.Handle, &H10, IntPtr.Zero, IntPtr.Zero)})
+                            Assert.False(CBool(systemShutdown.GetValue(Nothing)))
                             wndProc.Invoke(main, {Message.Create(main.Handle, &H11, IntPtr.Zero, IntPtr.Zero)})
                             Assert.True(CBool(systemShutdown.GetValue(Nothing)))
                             main.Close()
