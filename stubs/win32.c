@@ -1,6 +1,6 @@
-/* Stand-in for the two Windows DLL functions that Automatic System Cleaner calls: MoveFileExA
-   (kernel32) and SHEmptyRecycleBin (shell32). Built twice, as libkernel32.so and libshell32.so,
-   which is where Mono looks for those DLLs. */
+/* Stand-in for the Windows DLL functions that Automatic System Cleaner calls: MoveFileExA and
+   GetWindowsDirectoryA (kernel32), and SHEmptyRecycleBin (shell32). Built twice, as
+   libkernel32.so and libshell32.so, which is where Mono looks for those DLLs. */
 #include <stdio.h>
 #include <stdlib.h>
 #include <string.h>
@@ -14,7 +14,7 @@ static void slashes(char *path)
 
 /* No restart comes here (the restart is the host's), so a delayed move is made at once.
    Nonzero on success, 0 on failure, as Windows returns. */
-long MoveFileExA(const char *oldName, const char *newName, long flags)
+int MoveFileExA(const char *oldName, const char *newName, unsigned flags)
 {
     char *from = strdup(oldName), *to = strdup(newName);
     int ok;
@@ -25,6 +25,17 @@ long MoveFileExA(const char *oldName, const char *newName, long flags)
     free(from);
     free(to);
     return ok;
+}
+
+/* The Windows folder: the one that windir names, as on Windows, else C:\Windows on the drive
+   that stands for C:. The length copied, or the size needed when the buffer is too small. */
+unsigned GetWindowsDirectoryA(char *buffer, unsigned size)
+{
+    const char *dir = getenv("windir") ? getenv("windir") : "C:\\Windows";
+    if (strlen(dir) >= size)
+        return strlen(dir) + 1;
+    strcpy(buffer, dir);
+    return strlen(dir);
 }
 
 /* Empties this machine's recycle bin, the freedesktop Trash, through trash-cli.

@@ -171,6 +171,8 @@ Partial Public Class ASC
             ' The interval is in milliseconds: 1,000,000 ms is about 16.7 minutes. AutoReset keeps
             ' it firing, so the schedule is checked on every tick, not once.
             aTimer.Interval = 1000000
+            ' Elapsed comes on the form's thread, where the tick reads and loads the controls.
+            aTimer.SynchronizingObject = Me
             aTimer.Enabled = True
         Catch ex As Exception
 
@@ -188,10 +190,11 @@ Partial Public Class ASC
             ts = scheduledTimeSpan
             newDateTime = dateLastRan.Add(ts)
 
-            ' And does not short-circuit, so all three tests are evaluated. A scheduled run starts
-            ' only while the form is minimized.
+            ' And does not short-circuit, so all four tests are evaluated. A scheduled run starts
+            ' only while the form is minimized and no other clean is running.
             If autoClean = True And DateTime.Compare(DateTime.Now, newDateTime) > 0 And _
-                    Me.WindowState = FormWindowState.Minimized Then
+                    Me.WindowState = FormWindowState.Minimized And _
+                    (cleanerThread Is Nothing OrElse Not cleanerThread.IsAlive) Then
                 loadDefaultSettings()
                 cleanerThread = New System.Threading.Thread(AddressOf cleaner)
                 cleanerThread.IsBackground = True
@@ -280,183 +283,176 @@ Partial Public Class ASC
                 End If
             End If
 
-            Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
+            BeginInvoke(New MethodInvoker(Sub() Me.Cursor = System.Windows.Forms.Cursors.WaitCursor))
 
             'Creates Radar Bitmap
             Dim myAssembly As Assembly = Assembly.GetExecutingAssembly()
-            ' One bitmap is shared by all sections. Each Finally swaps it out, so only one box
-            ' shows it at a time.
+            ' One bitmap is shared by all sections. Each section swaps it out when it ends, so only
+            ' one box shows it at a time.
             Dim cleanerBitMap As New Bitmap(myAssembly.GetManifestResourceStream("AutomaticSystemCleaner.radar-transparent.gif"))
 
-            ' Each section has its own Try, so a failure in one never stops the later ones. The
-            ' Finally always sets the Complete image and clears the Tag, even when the section
-            ' threw.
+            ' Each section has its own Try, so a failure in one never stops the later ones. A section
+            ' that ends shows the Complete image, one that throws or is stopped the Failure image.
             If TempFilesCheckBox.Checked = True Then
                 Try
-                    TempFilesPictureBox.Image = cleanerBitMap
-                    TempFilesPictureBox.Tag = "radar"
+                    showSection(TempFilesPictureBox, cleanerBitMap, "radar")
                     findDirectories("c:\Documents and Settings\", "Temp")
-                    findDirectories("c:\Windows", "Temp")
+                    findDirectories(GetWindowsDir(), "Temp")
+                    showSection(TempFilesPictureBox, images.Images(0), "")
                 Catch ex As Exception
-                Finally
-                    TempFilesPictureBox.Image = images.Images(0)
-                    TempFilesPictureBox.Tag = ""
+                    showSection(TempFilesPictureBox, images.Images(1), "")
                 End Try
             End If
 
             If TempInternetFilesCheckBox.Checked = True Then
                 Try
-                    TempInternetFilesPictureBox.Image = cleanerBitMap
-                    TempInternetFilesPictureBox.Tag = "radar"
+                    showSection(TempInternetFilesPictureBox, cleanerBitMap, "radar")
                     findDirectories("c:\Documents and Settings\", "Temporary Internet Files")
                     ' The user's own cache is cleared like a matching folder; an empty path clears nothing.
                     Dim tempPath As String = System.Environment.GetFolderPath(Environment.SpecialFolder.InternetCache)
                     deleteFiles(tempPath)
                     deleteSubDirectories(tempPath)
+                    showSection(TempInternetFilesPictureBox, images.Images(0), "")
                 Catch ex As Exception
-                Finally
-                    TempInternetFilesPictureBox.Image = images.Images(0)
-                    TempInternetFilesPictureBox.Tag = ""
+                    showSection(TempInternetFilesPictureBox, images.Images(1), "")
                 End Try
             End If
 
             If DownloadedProgramsCheckBox.Checked = True Then
                 Try
-                    DownloadedProgramFilesPictureBox.Image = cleanerBitMap
-                    DownloadedProgramFilesPictureBox.Tag = "radar"
-                    findDirectories("c:\Windows", "Downloaded Program Files")
+                    showSection(DownloadedProgramFilesPictureBox, cleanerBitMap, "radar")
+                    findDirectories(GetWindowsDir(), "Downloaded Program Files")
+                    showSection(DownloadedProgramFilesPictureBox, images.Images(0), "")
                 Catch ex As Exception
-                Finally
-                    DownloadedProgramFilesPictureBox.Image = images.Images(0)
-                    DownloadedProgramFilesPictureBox.Tag = ""
+                    showSection(DownloadedProgramFilesPictureBox, images.Images(1), "")
                 End Try
             End If
 
             If OfflineWebPagesCheckBox.Checked = True Then
                 Try
-                    OfflineWebPagesPictureBox.Image = cleanerBitMap
-                    OfflineWebPagesPictureBox.Tag = "radar"
-                    findDirectories("c:\Windows", "Offline Web Pages")
+                    showSection(OfflineWebPagesPictureBox, cleanerBitMap, "radar")
+                    findDirectories(GetWindowsDir(), "Offline Web Pages")
+                    showSection(OfflineWebPagesPictureBox, images.Images(0), "")
                 Catch ex As Exception
-                Finally
-                    OfflineWebPagesPictureBox.Image = images.Images(0)
-                    OfflineWebPagesPictureBox.Tag = ""
+                    showSection(OfflineWebPagesPictureBox, images.Images(1), "")
                 End Try
             End If
 
             If PrefetchFilesCheckBox.Checked = True Then
                 Try
-                    PrefetchFilesPictureBox.Image = cleanerBitMap
-                    PrefetchFilesPictureBox.Tag = "radar"
-                    findDirectories("c:\Windows\Prefetch", "Prefetch")
+                    showSection(PrefetchFilesPictureBox, cleanerBitMap, "radar")
+                    findDirectories(GetWindowsDir() & "\Prefetch", "Prefetch")
+                    showSection(PrefetchFilesPictureBox, images.Images(0), "")
                 Catch ex As Exception
-                Finally
-                    PrefetchFilesPictureBox.Image = images.Images(0)
-                    PrefetchFilesPictureBox.Tag = ""
+                    showSection(PrefetchFilesPictureBox, images.Images(1), "")
                 End Try
             End If
 
             If CookiesCheckBox.Checked = True Then
                 Try
-                    CookiesPictureBox.Image = cleanerBitMap
-                    CookiesPictureBox.Tag = "radar"
+                    showSection(CookiesPictureBox, cleanerBitMap, "radar")
                     findDirectories("c:\Documents and Settings\", "Cookies")
+                    showSection(CookiesPictureBox, images.Images(0), "")
                 Catch ex As Exception
-                Finally
-                    CookiesPictureBox.Image = images.Images(0)
-                    CookiesPictureBox.Tag = ""
+                    showSection(CookiesPictureBox, images.Images(1), "")
                 End Try
             End If
 
             If WindowsUpdateCheckBox.Checked = True Then
                 Try
-                    WindowsUpdateFilesPictureBox.Image = cleanerBitMap
-                    WindowsUpdateFilesPictureBox.Tag = "radar"
+                    showSection(WindowsUpdateFilesPictureBox, cleanerBitMap, "radar")
                     deleteWindowsUpdateFiles()
+                    showSection(WindowsUpdateFilesPictureBox, images.Images(0), "")
                 Catch ex As Exception
-                Finally
-                    WindowsUpdateFilesPictureBox.Image = images.Images(0)
-                    WindowsUpdateFilesPictureBox.Tag = ""
+                    showSection(WindowsUpdateFilesPictureBox, images.Images(1), "")
                 End Try
             End If
 
             If GarbageFilesCheckBox.Checked = True Then
                 Try
-                    GarbageFilesPictureBox.Image = cleanerBitMap
-                    GarbageFilesPictureBox.Tag = "radar"
+                    showSection(GarbageFilesPictureBox, cleanerBitMap, "radar")
                     ' Four separate passes over the whole C:\ tree, one per pattern.
                     findGarbageFiles("C:\", "*.tmp")
                     findGarbageFiles("C:\", "*.log")
                     findGarbageFiles("C:\", "*.gid")
                     findGarbageFiles("C:\", "*.chk")
+                    showSection(GarbageFilesPictureBox, images.Images(0), "")
                 Catch ex As Exception
-                Finally
-                    GarbageFilesPictureBox.Image = images.Images(0)
-                    GarbageFilesPictureBox.Tag = ""
+                    showSection(GarbageFilesPictureBox, images.Images(1), "")
                 End Try
             End If
 
             If RecycleBinCheckBox.Checked = True Then
                 Try
-                    RecycleBinPictureBox.Image = cleanerBitMap
-                    RecycleBinPictureBox.Tag = "radar"
+                    showSection(RecycleBinPictureBox, cleanerBitMap, "radar")
                     emptyRecycleBinEmpty("", True, True, True)
+                    showSection(RecycleBinPictureBox, images.Images(0), "")
                 Catch ex As Exception
-                Finally
-                    RecycleBinPictureBox.Image = images.Images(0)
-                    RecycleBinPictureBox.Tag = ""
+                    showSection(RecycleBinPictureBox, images.Images(1), "")
                 End Try
             End If
 
             If InternetHistoryCheckBox.Checked = True Then
                 Try
-                    InternetHistoryPictureBox.Image = cleanerBitMap
-                    InternetHistoryPictureBox.Tag = "radar"
+                    showSection(InternetHistoryPictureBox, cleanerBitMap, "radar")
                     findDirectories("c:\Documents and Settings\", "History")
                     findGarbageFiles("C:\Documents and Settings\", "index.dat")
                     deleteInternetHistory()
                     setMaintCleanupScheduler()
+                    showSection(InternetHistoryPictureBox, images.Images(0), "")
                 Catch ex As Exception
-                Finally
-                    InternetHistoryPictureBox.Image = images.Images(0)
-                    InternetHistoryPictureBox.Tag = ""
+                    showSection(InternetHistoryPictureBox, images.Images(1), "")
                 End Try
             End If
             If RunHistoryCheckBox.Checked = True Then
                 Try
-                    RunHistoryPictureBox.Image = cleanerBitMap
-                    RunHistoryPictureBox.Tag = "radar"
+                    showSection(RunHistoryPictureBox, cleanerBitMap, "radar")
                     Dim myRegKey As RegistryKey
                     myRegKey = Registry.CurrentUser.OpenSubKey("Software\\Microsoft\\Windows\\CurrentVersion\\Explorer", True)
-                    ' DeleteSubKeyTree removes the entire RunMRU key with its values. If the
-                    ' Explorer key cannot be opened, the call throws and the catch skips it.
-                    myRegKey.DeleteSubKeyTree("RunMRU")
+                    ' DeleteSubKeyTree removes the entire RunMRU key with its values; a missing
+                    ' RunMRU is nothing to clean. If the Explorer key cannot be opened, the call
+                    ' throws and the section fails.
+                    myRegKey.DeleteSubKeyTree("RunMRU", False)
+                    myRegKey.Close()
+                    showSection(RunHistoryPictureBox, images.Images(0), "")
                 Catch ex As Exception
-                Finally
-                    RunHistoryPictureBox.Image = images.Images(0)
-                    RunHistoryPictureBox.Tag = ""
+                    showSection(RunHistoryPictureBox, images.Images(1), "")
                 End Try
             End If
             If RecentDocumentsCheckBox.Checked = True Then
                 Try
-                    RecentDocumentsPictureBox.Image = cleanerBitMap
-                    RecentDocumentsPictureBox.Tag = "radar"
+                    showSection(RecentDocumentsPictureBox, cleanerBitMap, "radar")
                     Dim myRegKey As RegistryKey
                     myRegKey = Registry.CurrentUser.OpenSubKey("Software\\Microsoft\\Windows\\CurrentVersion\\Explorer", True)
-                    myRegKey.DeleteSubKeyTree("RecentDocs")
+                    myRegKey.DeleteSubKeyTree("RecentDocs", False)
+                    myRegKey.Close()
+                    showSection(RecentDocumentsPictureBox, images.Images(0), "")
                 Catch ex As Exception
-                Finally
-                    RecentDocumentsPictureBox.Image = images.Images(0)
-                    RecentDocumentsPictureBox.Tag = ""
+                    showSection(RecentDocumentsPictureBox, images.Images(1), "")
                 End Try
             End If
+            ' Posted after every section's picture, so no box shows the bitmap any more.
+            BeginInvoke(New MethodInvoker(AddressOf cleanerBitMap.Dispose))
         Catch ex As Exception
         Finally
             ' Runs on every exit, including the early return for an expired trial, so the button
             ' always returns to its idle caption.
-            CleanButton.Text = "Clean System Now"
-            Me.Cursor = System.Windows.Forms.Cursors.Arrow
+            BeginInvoke(New MethodInvoker(Sub()
+                                              CleanButton.Text = "Clean System Now"
+                                              Me.Cursor = System.Windows.Forms.Cursors.Arrow
+                                          End Sub))
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' Shows a section's picture and sets the Tag that the Stop handler reads. The cleaner thread
+    ''' posts it to the form's thread without waiting, so Stop can abort the cleaner at any point.
+    ''' </summary>
+    Private Sub showSection(ByVal box As PictureBox, ByVal image As Image, ByVal tag As String)
+        BeginInvoke(New MethodInvoker(Sub()
+                                          box.Image = image
+                                          box.Tag = tag
+                                      End Sub))
     End Sub
 
     Private Sub deleteInternetHistory()

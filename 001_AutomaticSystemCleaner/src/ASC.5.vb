@@ -183,8 +183,6 @@ Partial Public Class ASC
             Dim usrGrp As Management.ManagementObjectCollection = searcher.GetInstances
             Dim intUser As Management.ManagementBaseObject
             For Each intUser In usrGrp
-                MsgBox(intUser.Properties.Item("Name").Value)
-
                 Me.usersList.Add(intUser.Properties.Item("Name").Value)
 
             Next
@@ -410,13 +408,13 @@ Partial Public Class ASC
     End Sub
 
     ''' <summary>
-    ''' Removes folders under c:\Windows whose names start and end with "$". The single Try means
-    ''' the first folder that fails to delete stops the rest.
+    ''' Removes folders under the Windows folder whose names start and end with "$". The single Try
+    ''' means the first folder that fails to delete stops the rest.
     ''' </summary>
     Private Sub deleteWindowsUpdateFiles()
 
         Try
-            Dim dir As New DirectoryInfo("c:\Windows")
+            Dim dir As New DirectoryInfo(GetWindowsDir())
 
             ' "$*$" requires a "$" at both ends of the folder name.
             For Each subDir As DirectoryInfo In dir.GetDirectories("$*$")
@@ -455,8 +453,8 @@ Partial Public Class ASC
             ' And 4 = 4. False contributes 0. With every default left at True, flags = 1 Or 2 Or 4
             ' = 7.
             flags = (noConfirmation And 1) Or (NoProgress And 2) Or (NoSound And 4)
-            ' The second argument is an empty string, not rootPath.
-            SHEmptyRecycleBin(Me.Handle.ToInt32, "", (flags))
+            ' The window handle is read on the form's thread, as the cleaner thread calls this.
+            SHEmptyRecycleBin(CInt(Invoke(New Func(Of Integer)(Function() Me.Handle.ToInt32))), rootPath, (flags))
         Catch ex As Exception
         End Try
 

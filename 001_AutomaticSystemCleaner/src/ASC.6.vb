@@ -113,14 +113,14 @@ Partial Public Class ASC
     End Sub
 
     ''' <summary>
-    ''' Accepts anything IsNumeric accepts and keeps Int of it. For example, " 7.9" becomes 7 and
-    ''' the box is rewritten to "7". Int rounds down, so "-2.5" becomes -3, and zero and negatives
-    ''' pass through. A value beyond Integer range is written to settingsKey first; the assignment
-    ''' to scheduledDays then throws and is swallowed, leaving the field and box unchanged.
+    ''' Accepts anything IsNumeric accepts whose Int is at least 1 and keeps Int of it. For example,
+    ''' " 7.9" becomes 7 and the box is rewritten to "7"; zero and negatives are refused. A value
+    ''' beyond Integer range is written to settingsKey first; the assignment to scheduledDays then
+    ''' throws and is swallowed, leaving the field and box unchanged.
     ''' </summary>
     Private Sub validateDaysBetween(ByVal settingsKey As RegistryKey)
         Try
-            If IsNumeric(ScheduledDaysTextBox.Text) Then
+            If IsNumeric(ScheduledDaysTextBox.Text) AndAlso Int(Trim(ScheduledDaysTextBox.Text)) > 0 Then
                 settingsKey.SetValue("ScheduledDays", Int(Trim(ScheduledDaysTextBox.Text)))
                 scheduledDays = Int(Trim(ScheduledDaysTextBox.Text))
                 ScheduledDaysTextBox.Text = Int(Trim(ScheduledDaysTextBox.Text))
@@ -156,6 +156,8 @@ Partial Public Class ASC
             End If
         Catch ex As Exception
             setSchedulerByUser()
+        Finally
+            If sKey IsNot Nothing Then sKey.Close()
         End Try
     End Sub
 
@@ -178,6 +180,8 @@ Partial Public Class ASC
                 aTimer.Enabled = False
             End If
         Catch ex As Exception
+        Finally
+            If sKey IsNot Nothing Then sKey.Close()
         End Try
     End Sub
 

@@ -47,7 +47,7 @@ Partial Public Class ASC
     ''' The ANSI entry point is named, so path strings are converted to the system code page before
     ''' the call. Names that code page cannot represent will not reach the file system intact.
     ''' </summary>
-    Private Declare Function MoveFileEx Lib "kernel32" Alias "MoveFileExA" (ByVal OldFilename As String, ByVal NewFileName As String, ByVal nWord As Long) As Long
+    Private Declare Function MoveFileEx Lib "kernel32" Alias "MoveFileExA" (ByVal OldFilename As String, ByVal NewFileName As String, ByVal nWord As Integer) As Integer
     ''' <summary>
     ''' Per the Shell API, a Nothing root path targets the recycle bins of all drives, and dwFlags
     ''' selects which confirmation and progress UI is suppressed. The return value is an HRESULT
@@ -62,7 +62,7 @@ Partial Public Class ASC
     ''' characters. The return value is the number of characters copied, and only that prefix of the
     ''' buffer is meaningful.
     ''' </summary>
-    Private Declare Function GetWindowsDirectory Lib "kernel32" Alias "GetWindowsDirectoryA" (ByVal lpBuffer As String, ByVal nSize As Long) As Long
+    Private Declare Function GetWindowsDirectory Lib "kernel32" Alias "GetWindowsDirectoryA" (ByVal lpBuffer As String, ByVal nSize As Integer) As Integer
 
     Private usersList As ArrayList
     Private images As New System.Windows.Forms.ImageList
@@ -81,8 +81,8 @@ Partial Public Class ASC
     Private trialExpired As Boolean = True
 
     ''' <summary>
-    ''' System.Timers.Timer raises Elapsed on a thread-pool thread, not the UI thread, so any
-    ''' handler that touches controls on this form has to marshal through Invoke or BeginInvoke.
+    ''' System.Timers.Timer raises Elapsed on a thread-pool thread unless its SynchronizingObject is
+    ''' set; automaticScheduler sets it to this form, so the tick runs on the form's thread.
     ''' </summary>
     Private aTimer As New Timers.Timer
     Private showIcon As Boolean

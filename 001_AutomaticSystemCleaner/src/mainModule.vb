@@ -9,7 +9,7 @@ Module mainModule
             Dim bRunMinimized As Boolean = False
             Dim i As Integer
             ' Only slot 0 is read; it must be "True" or "False", as other text fails the Boolean
-            ' conversion and startup ends silently in the Catch.
+            ' conversion and startup ends in the Catch with its message.
             If cmdArgs.Length > 0 Then
                 ' Place the correct command line argument for minimizing the application in the array slot 0 for runMinimized startup option
                 For i = 0 To UBound(cmdArgs)
@@ -23,7 +23,7 @@ Module mainModule
             frmStartup.runMinimized = bRunMinimized
             Application.Run(frmStartup)
         Catch exp As Exception
-            'Something failed during startup; the error is ignored
+            MsgBox(exp.Message.ToString(), MsgBoxStyle.Critical)
         End Try
     End Sub
 End Module

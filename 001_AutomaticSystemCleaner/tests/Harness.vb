@@ -21,6 +21,8 @@ Module Harness
                 Not ("" & Environment.GetEnvironmentVariable("MONO_REGISTRY_PATH")).StartsWith(scratch) Then
             Throw New InvalidOperationException("Run the tests through tests/run: they delete files.")
         End If
+        ' A control touched from another thread throws, as it does under .NET's debugger.
+        Control.CheckForIllegalCrossThreadCalls = True
         ' Windows that a failed test left open.
         For Each form In Application.OpenForms.Cast(Of Form)().ToList()
             form.Dispose()

@@ -32,11 +32,18 @@ Public Class SettingsTests
         form.Dispose()
     End Sub
 
-    ''' <summary>The timer's tick, with the window minimized by the user.</summary>
+    ''' <summary>One tick of the program's own timer, with the window minimized by the user.</summary>
     Private Shared Sub Tick(ByVal form As ASC)
         form.WindowState = FormWindowState.Minimized
         WaitUntil(Function() form.WindowState = FormWindowState.Minimized)
-        form.startCleanerThread(Nothing, Nothing)
+        Dim timer As Timers.Timer = CType(Field(form, "aTimer"), Timers.Timer)
+        Dim ticked As Boolean
+        Dim tick As Timers.ElapsedEventHandler = Sub() ticked = True
+        AddHandler timer.Elapsed, tick
+        timer.Interval = 50
+        WaitUntil(Function() ticked)
+        timer.Interval = 1000000
+        RemoveHandler timer.Elapsed, tick
         WaitForCleaner(form)
     End Sub
 
