@@ -31,11 +31,15 @@ int MoveFileExA(const char *oldName, const char *newName, unsigned flags)
    that stands for C:. The length copied, or the size needed when the buffer is too small. */
 unsigned GetWindowsDirectoryA(char *buffer, unsigned size)
 {
-    const char *dir = getenv("windir") ? getenv("windir") : "C:\\Windows";
-    if (strlen(dir) >= size)
-        return strlen(dir) + 1;
+    const char *dir = getenv("windir");
+    size_t length;
+    if (!dir)
+        dir = "C:\\Windows";
+    length = strlen(dir);
+    if (length >= size)
+        return length + 1;
     strcpy(buffer, dir);
-    return strlen(dir);
+    return length;
 }
 
 /* Empties this machine's recycle bin, the freedesktop Trash, through trash-cli.
