@@ -7,20 +7,6 @@ Imports System.Timers
 Partial Public Class ASC
     Inherits System.Windows.Forms.Form
 
-#Region " Controls "
-
-#End Region
-
-#Region " Declarations "
-
-    'Declares a thread to execute the cleaner method
-
-    'Form properties
-
-    'Defines the delegate 
-
-#End Region
-
 #Region " Properties "
 
     Public Property runMinimized() As Boolean
@@ -71,13 +57,13 @@ Partial Public Class ASC
     Private Function GetWindowsDir() As String
         Try
             Dim s As String
-            Dim n As Long
+            Dim n As Integer
             ' Uses a 255-character buffer. GetWindowsDirectory returns the length it wrote, and
             ' Left trims the padding. Example: "C:\Windows" returns 10. If an exception occurs,
             ' the function returns Nothing.
             s = New String("0"c, 255)
             n = GetWindowsDirectory(s, 255)
-            GetWindowsDir = Strings.Left(s, CInt(n))
+            GetWindowsDir = Strings.Left(s, n)
         Catch ex As Exception
 
         End Try
@@ -109,10 +95,10 @@ Partial Public Class ASC
             ' distinct numbered name in tempDir.
             indexFileCounter = indexFileCounter + 1
             Dim destination As String = di.FullName & indexFileCounter
-            ' Flag 4 is MOVEFILE_DELAY_UNTIL_REBOOT, so the move is only queued and happens at the
-            ' next restart. Files held open by Windows can still be moved this way. Example: the
-            ' third file queued in a run goes to "<startup>\tempDir\3".
-            Dim result As Long = MoveFileEx(path, destination, 4)
+            ' MOVEFILE_DELAY_UNTIL_REBOOT only queues the move, which happens at the next restart.
+            ' Files held open by Windows can still be moved this way. Example: the third file
+            ' queued in a run goes to "<startup>\tempDir\3".
+            Dim result As Integer = MoveFileEx(path, destination, MOVEFILE_DELAY_UNTIL_REBOOT)
 
             If result <> 1 Then
 
@@ -181,14 +167,12 @@ Partial Public Class ASC
 
     Public Sub startCleanerThread(ByVal source As Object, ByVal e As ElapsedEventArgs)
         Try
-            Dim ts As TimeSpan
             Dim newDateTime As DateTime
             ' Example: with scheduledDays = 7, a run happens on the first tick that is more than 7
             ' days after dateLastRan.
             Dim scheduledTimeSpan As New TimeSpan(scheduledDays, 0, 0, 0)
 
-            ts = scheduledTimeSpan
-            newDateTime = dateLastRan.Add(ts)
+            newDateTime = dateLastRan.Add(scheduledTimeSpan)
 
             ' And does not short-circuit, so all four tests are evaluated. A scheduled run starts
             ' only while the form is minimized and no other clean is running.
@@ -547,7 +531,7 @@ Partial Public Class ASC
         End Try
     End Sub
 
-#Region "Verfiy License"
+#Region "Verify License"
     'Methods for License
     Private Sub oneInstanceTest()
         Try

@@ -5,8 +5,6 @@ Imports System.ComponentModel
 Partial Public Class ASC
     Inherits System.Windows.Forms.Form
 
-#Region " Code that pre-existed before the Partial Class was introduced "
-
     ''' <summary>
     ''' Copies every check box to the per-user registry area, then applies the auto-clean and icon
     ''' choices at once. RegistryKey.SetValue stores a Boolean as the text "True" or "False", so
@@ -138,12 +136,10 @@ Partial Public Class ASC
     ''' </summary>
     Private Sub setScheduler()
         Dim exeString As Object
-        Dim localRegKey As RegistryKey
         Dim sKey As RegistryKey
         Try
             exeString = Application.ExecutablePath & " True"
-            localRegKey = Registry.LocalMachine
-            sKey = localRegKey.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+            sKey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
             If autoClean Then
                 sKey.SetValue("AutomaticSystemCleaner", exeString)
                 'Set timer and start now!  
@@ -163,12 +159,10 @@ Partial Public Class ASC
 
     Private Sub setSchedulerByUser()
         Dim exeString As Object
-        Dim localRegKey As RegistryKey
         Dim sKey As RegistryKey
         Try
             exeString = Application.ExecutablePath & " True"
-            localRegKey = Registry.CurrentUser
-            sKey = localRegKey.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
+            sKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\Run", True)
             If autoClean Then
                 sKey.SetValue("AutomaticSystemCleaner", exeString)
                 'Set timer and start now!  
@@ -192,12 +186,10 @@ Partial Public Class ASC
     ''' </summary>
     Private Sub setMaintCleanupScheduler()
         Dim exeString As Object
-        Dim localRegKey As RegistryKey
         Dim sKey As RegistryKey
         Try
             exeString = Application.StartupPath & "\MaintCleanup.exe"
-            localRegKey = Registry.LocalMachine
-            sKey = localRegKey.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\RunOnce", True)
+            sKey = Registry.LocalMachine.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\RunOnce", True)
             If (Not autoClean) Then
                 sKey.SetValue("AutomaticSystemCleanerMaintCleanup", exeString)
             End If
@@ -208,12 +200,10 @@ Partial Public Class ASC
 
     Private Sub setMaintCleanupSchedulerByUser()
         Dim exeString As Object
-        Dim localRegKey As RegistryKey
         Dim sKey As RegistryKey
         Try
             exeString = Application.StartupPath & "\MaintCleanup.exe"
-            localRegKey = Registry.CurrentUser
-            sKey = localRegKey.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\RunOnce", True)
+            sKey = Registry.CurrentUser.OpenSubKey("Software\Microsoft\Windows\CurrentVersion\RunOnce", True)
             If (Not autoClean) Then
                 sKey.SetValue("AutomaticSystemCleanerMaintCleanup", exeString)
             End If
@@ -446,6 +436,5 @@ Partial Public Class ASC
 
         End Try
     End Sub
-#End Region
 
 End Class

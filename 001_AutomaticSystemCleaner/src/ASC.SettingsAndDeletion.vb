@@ -454,7 +454,7 @@ Partial Public Class ASC
             ' = 7.
             flags = (noConfirmation And 1) Or (NoProgress And 2) Or (NoSound And 4)
             ' The window handle is read on the form's thread, as the cleaner thread calls this.
-            SHEmptyRecycleBin(CInt(Invoke(New Func(Of Integer)(Function() Me.Handle.ToInt32))), rootPath, (flags))
+            SHEmptyRecycleBin(CInt(Invoke(New Func(Of Integer)(Function() Me.Handle.ToInt32))), rootPath, flags)
         Catch ex As Exception
         End Try
 

@@ -1,5 +1,4 @@
 Imports System.ComponentModel
-Imports System.Text
 Public Class AboutASC
 
 #Region "Events"
@@ -24,12 +23,9 @@ Public Class AboutASC
 
     Private Sub EmailButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles EmailButton.Click
 
-        Dim url As New StringBuilder
-        url.Append("mailto:techsupport@brightpath.example")
-
         Dim psi As New System.Diagnostics.ProcessStartInfo
         Dim handler As New Process()
-        psi.FileName = url.ToString()
+        psi.FileName = "mailto:techsupport@brightpath.example"
         ' This must be True so the mailto: address opens in the default mail handler.
         psi.UseShellExecute = True
         psi.RedirectStandardOutput = False
