@@ -369,7 +369,7 @@ Partial Public Class ASC
             If RecycleBinCheckBox.Checked = True Then
                 Try
                     showSection(RecycleBinPictureBox, cleanerBitMap, "radar")
-                    emptyRecycleBinEmpty("", True, True, True)
+                    emptyRecycleBin("", True, True, True)
                     showSection(RecycleBinPictureBox, images.Images(0), "")
                 Catch ex As Exception
                     showSection(RecycleBinPictureBox, images.Images(1), "")
@@ -515,7 +515,7 @@ Partial Public Class ASC
                 automaticScheduler()
             End If
 
-            NotifyIcon1.Visible = showIcon
+            NotifyIcon1.Visible = showTrayIcon
             SaveSettingsButton.Enabled = False
 
             maintenanceTempDir()

@@ -30,8 +30,8 @@ Partial Public Class ASC
             ' The field must be updated before setScheduler, which decides on it.
             autoClean = AutoCleanCheckBox.Checked
             Application.UserAppDataRegistry.SetValue("ShowIcon", ShowIconCheckBox.Checked)
-            showIcon = ShowIconCheckBox.Checked
-            NotifyIcon1.Visible = showIcon
+            showTrayIcon = ShowIconCheckBox.Checked
+            NotifyIcon1.Visible = showTrayIcon
             ' The day count is stored only while auto clean is on. With it off, the old stored
             ' value is kept.
             If autoClean Then
@@ -413,8 +413,8 @@ Partial Public Class ASC
     Private Sub AboutMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AboutMenuItem.Click
         Try
             ' Each click opens another non-modal About window.
-            Dim CruiseShip As New AboutASC
-            CruiseShip.Show()
+            Dim aboutForm As New AboutASC
+            aboutForm.Show()
         Catch ex As Exception
 
         End Try
@@ -430,8 +430,8 @@ Partial Public Class ASC
 
     Private Sub unlockMenuClick(ByVal sender As Object, ByVal e As EventArgs)
         Try
-            Dim CruiseShip As New AboutASC
-            CruiseShip.Show()
+            Dim aboutForm As New AboutASC
+            aboutForm.Show()
         Catch ex As Exception
 
         End Try

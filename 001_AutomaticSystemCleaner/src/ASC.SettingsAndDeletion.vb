@@ -75,7 +75,7 @@ Partial Public Class ASC
             dateLastRan = Application.CommonAppDataRegistry.GetValue("DateLastRan")
 
             ShowIconCheckBox.Checked = Application.CommonAppDataRegistry.GetValue("ShowIcon")
-            showIcon = Application.CommonAppDataRegistry.GetValue("ShowIcon")
+            showTrayIcon = Application.CommonAppDataRegistry.GetValue("ShowIcon")
 
             ' The inner Try catches only a stored value that cannot convert to a Date, and uses
             ' the current time for it. A missing value gives the default Date and does not reach
@@ -153,7 +153,7 @@ Partial Public Class ASC
             dateLastRan = Application.UserAppDataRegistry.GetValue("DateLastRan")
 
             ShowIconCheckBox.Checked = Application.UserAppDataRegistry.GetValue("ShowIcon")
-            showIcon = Application.UserAppDataRegistry.GetValue("ShowIcon")
+            showTrayIcon = Application.UserAppDataRegistry.GetValue("ShowIcon")
 
             Try
                 dateInstalled = Application.UserAppDataRegistry.GetValue("DateInstalled")
@@ -180,16 +180,16 @@ Partial Public Class ASC
     Private Sub getUsers()
         Try
             Dim searcher As New Management.ManagementClass("Win32_UserAccount")
-            Dim usrGrp As Management.ManagementObjectCollection = searcher.GetInstances
-            Dim intUser As Management.ManagementBaseObject
-            For Each intUser In usrGrp
-                Me.usersList.Add(intUser.Properties.Item("Name").Value)
+            Dim userAccounts As Management.ManagementObjectCollection = searcher.GetInstances
+            Dim userAccount As Management.ManagementBaseObject
+            For Each userAccount In userAccounts
+                Me.usersList.Add(userAccount.Properties.Item("Name").Value)
 
             Next
             ' Disposes the WMI collection and class once enumeration is finished.
-            usrGrp.Dispose()
+            userAccounts.Dispose()
             searcher.Dispose()
-            usrGrp = Nothing
+            userAccounts = Nothing
             searcher = Nothing
         Catch ex As Exception
 
@@ -428,7 +428,7 @@ Partial Public Class ASC
     ''' Empties the Recycle Bin through SHEmptyRecycleBin. By default it shows no confirmation, no
     ''' progress and plays no sound.
     ''' </summary>
-    Public Sub emptyRecycleBinEmpty(Optional ByVal rootPath As String = "", _
+    Public Sub emptyRecycleBin(Optional ByVal rootPath As String = "", _
                            Optional ByVal noConfirmation As Boolean = True, _
                            Optional ByVal NoProgress As Boolean = True, _
                            Optional ByVal NoSound As Boolean = True)
@@ -558,10 +558,10 @@ Partial Public Class ASC
             autoClean = Me.AutoCleanCheckBox.Checked
 
             Application.CommonAppDataRegistry.SetValue("ShowIcon", Me.ShowIconCheckBox.Checked)
-            showIcon = Me.ShowIconCheckBox.Checked
+            showTrayIcon = Me.ShowIconCheckBox.Checked
 
             ' The tray icon's visibility follows the saved ShowIcon choice straight away.
-            NotifyIcon1.Visible = showIcon
+            NotifyIcon1.Visible = showTrayIcon
 
 
             'now setup my scheduler

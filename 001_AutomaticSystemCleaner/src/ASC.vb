@@ -85,7 +85,7 @@ Partial Public Class ASC
     ''' set; automaticScheduler sets it to this form, so the tick runs on the form's thread.
     ''' </summary>
     Private aTimer As New Timers.Timer
-    Private showIcon As Boolean
+    Private showTrayIcon As Boolean
     Private indexFileCounter As Integer = 0
     Private unlockMenu As New MenuItem()
     ''' <summary>
