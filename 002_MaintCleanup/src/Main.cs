@@ -1,35 +1,28 @@
-using Microsoft.VisualBasic.CompilerServices;
 using System;
 using System.IO;
 
 namespace MaintCleanup
 {
-    [StandardModule]
-    public sealed class Main
+    public static class Main
     {
         [STAThread]
         public static void Start()
         {
             try
             {
-                string filePath = null;
-                DirectoryInfo tempDir = null;
                 try
                 {
-                    tempDir = new DirectoryInfo(System.Windows.Forms.Application.StartupPath + @"\tempDir\");
+                    DirectoryInfo tempDir = new DirectoryInfo(System.Windows.Forms.Application.StartupPath + @"\tempDir\");
                     if (tempDir.Exists)
                     {
                         foreach (string file in Directory.GetFiles(System.Windows.Forms.Application.StartupPath + @"\tempDir\"))
                         {
-                            filePath = file;
-                            File.Delete(filePath);
+                            File.Delete(file);
                         }
                     }
                 }
-                catch (System.Exception exception1)
+                catch (Exception)
                 {
-                    ProjectData.SetProjectError(exception1);
-                    ProjectData.ClearProjectError();
                 }
             }
             finally
